@@ -15,6 +15,10 @@ Partial Public Class Procedura_guidata
     Dim stato As Integer = 0
     Dim defaultBaudRateIndex As Integer = 4
     Dim lastBaudRateIndex As Integer = 4
+    Dim inifile As String
+    Dim fw As Integer
+    Dim ricautComs() As String = {}
+    Dim ricautIndCom, ricautAddr, ricautBaud, ricautParity As Integer
     Private Function receiveModbus() As Boolean
         Try
             If mCom.Serial_isOpen Then mCom.Serial_Close()
@@ -677,7 +681,7 @@ parte_visuale:
 
     Dim wkdir As String = ""
 
-    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
         wkdir = INI_LEGGI(inifile, sezGenerale, keyWkDir, "")
         Dim FBD As New FolderBrowserDialog
         FBD.Description = My.Resources.WorkDir
@@ -801,6 +805,5 @@ parte_visuale:
     End Sub
 
 
-    Dim TabPage10 As New DratefenTabPage
 
 End Class

@@ -430,11 +430,11 @@ Partial Public Class Procedura_guidata
 
     End Sub
 
-    Private Sub LinguaToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub LinguaToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles LinguaToolStripMenuItem.Click
         cambiaLingua(True)
     End Sub
 
-    Private Sub ControllaAggiornamentoToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub ControllaAggiornamentoToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ControllaAggiornamentoToolStripMenuItem.Click
         checkVersione()
     End Sub
 
