@@ -28,11 +28,11 @@ Partial Public Class Procedura_guidata
             Dim str As String = cmbModbusBaud.Items(cmbModbusBaud.SelectedIndex)
             str = str.Substring(0, str.IndexOf(" "))
             Dim mParity As System.IO.Ports.Parity
-            ' Parity index here: 0 is None, 1 is Even, anything else is Odd.
+            ' Parity index here: 0 is None, 2 is Even, anything else is Odd.
             If cmbModbusParity.SelectedIndex = 0 Then
 
                 mParity = Parity.None
-            ElseIf cmbModbusParity.SelectedIndex = 1 Then
+            ElseIf cmbModbusParity.SelectedIndex = 2 Then
                 mParity = Parity.Even
             Else
                 mParity = Parity.Odd
@@ -81,9 +81,9 @@ Partial Public Class Procedura_guidata
             End If
             ' Register 3 packs the Modbus address in its high byte and the parity index in its low
             ' byte. Register 4 packs the baud index (high byte) and the response delay (low byte).
-            NumericUpDownModbusNewAddr.Value = CDec(vals(0) / 256)
+            NumericUpDownModbusNewAddr.Value = vals(0) \ 256
             ComboBoxNewParity.SelectedIndex = vals(0) And (16 * 16 - 1)
-            ComboBoxNewBaud.SelectedIndex = vals(1) / 256
+            ComboBoxNewBaud.SelectedIndex = vals(1) \ 256
             NumericUpDownDelay.Value = vals(1) And (16 * 16 - 1)
 
             'Read Fixed Parameters (setup parameters)
