@@ -10,8 +10,13 @@ bash stubs/start-device.sh build
 out=tests/bin/Debug/net48
 cp "$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')"xunit.runner.console/2.9.3/tools/net48/* "$out/"
 export HOME=$(mktemp -d) LD_PRELOAD=$PWD/stubs/bin/ptyioctl.so
+# Xvfb picks a free display and names it once it is ready.
+Xvfb -displayfd 3 -screen 0 1024x768x24 -nolisten tcp 3>"$HOME/display" &
+trap 'kill $!' EXIT
+until [ -s "$HOME/display" ]; do sleep 0.1; done
+export DISPLAY=:$(cat "$HOME/display")
 set +e
-xvfb-run -a -s "-screen 0 1024x768x24" mono "$out/xunit.console.exe" "$out/QuareNor.Tests.dll" -parallel none -noshadow "$@" | tee "$HOME/out.txt"
+mono "$out/xunit.console.exe" "$out/QuareNor.Tests.dll" -parallel none -noshadow "$@" | tee "$HOME/out.txt"
 rc=${PIPESTATUS[0]}
 sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' "$HOME/out.txt" |
   while read -r t e f s; do echo "$((t - e - f - s)) passed, $((e + f)) failed"; done
