@@ -34,7 +34,9 @@ Friend Class Wizard
         Return F.TabControl1.TabPages(0)
     End Function
 
+    ''' <summary>Like a mouse click: a button takes the focus first.</summary>
     Sub Click(ByVal item As Object)
+        If TypeOf item Is Control Then item.Focus()
         item.PerformClick()
         Application.DoEvents()
     End Sub
