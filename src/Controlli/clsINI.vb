@@ -18,7 +18,7 @@ Namespace Global.Controlli
                 Dim t As String = line.Trim()
                 If t.StartsWith("[") Then
                     inSection = String.Equals(t.Trim("["c, "]"c), section, StringComparison.OrdinalIgnoreCase)
-                ElseIf inSection AndAlso t.Contains("=") AndAlso String.Equals(t.Substring(0, t.IndexOf("=")).Trim(), key, StringComparison.OrdinalIgnoreCase) Then
+                ElseIf inSection AndAlso ERigaDi(t, key) Then
                     Return t.Substring(t.IndexOf("=") + 1).Trim()
                 End If
             Next
@@ -43,7 +43,7 @@ Namespace Global.Controlli
                     inSection = String.Equals(t.Trim("["c, "]"c), section, StringComparison.OrdinalIgnoreCase)
                     If inSection Then fine = i + 1
                 ElseIf inSection Then
-                    If t.Contains("=") AndAlso String.Equals(t.Substring(0, t.IndexOf("=")).Trim(), key, StringComparison.OrdinalIgnoreCase) Then
+                    If ERigaDi(t, key) Then
                         lines(i) = riga
                         IO.File.WriteAllLines(file, lines)
                         Exit Sub
@@ -59,6 +59,13 @@ Namespace Global.Controlli
             End If
             IO.File.WriteAllLines(file, lines)
         End Sub
+
+        ''' <summary>
+        ''' True when the trimmed line t sets key.
+        ''' </summary>
+        Private Function ERigaDi(ByVal t As String, ByVal key As String) As Boolean
+            Return t.Contains("=") AndAlso String.Equals(t.Substring(0, t.IndexOf("=")).Trim(), key, StringComparison.OrdinalIgnoreCase)
+        End Function
 
     End Module
 
