@@ -52,7 +52,7 @@ Friend Class Wizard
 
     ''' <summary>A private field of the form, read as the program holds it.</summary>
     Function Field(ByVal name As String) As Object
-        Return GetType(Procedura_guidata).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F)
+        Return Hidden(F, GetType(Procedura_guidata), name)
     End Function
 
     ''' <summary>Connects to the stand-in on /dev/ttyUSB0 through the manual connection page.</summary>
