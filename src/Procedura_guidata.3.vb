@@ -440,8 +440,8 @@ parte_visuale:
 
             Dim polInt As Integer
             If vals(0) > 1008 Then
-                ' Any nonzero condition register counts as unipolar, not only bit 0.
-                If vals(1) = 0 Then
+                ' Bit 0 of the condition register is the polarity; bit 8 is the float order.
+                If (vals(1) And 1) = 0 Then
                     TextBoxADCPolarity.Text = My.Resources.Bipolar
                     polInt = 0
                 Else

@@ -297,6 +297,12 @@ Public Class JobTests
             w.Click(f.ButtonEndCalWith)
             Assert.Same(f.TabPage33, w.Page())
         End Using
+        Using d As New Device("2=256"), w As New Wizard()
+            w.Connect()
+            w.Click(w.F.btnTestCfg)
+            w.WaitFor(Function() w.F.TextBoxFPConfig.Text = "FP L/H")
+            Assert.Equal({Res.Bipolar, "49.95"}, {w.F.TextBoxADCPolarity.Text, w.F.TextBoxInteger.Text})
+        End Using
     End Sub
 
     <Fact>
