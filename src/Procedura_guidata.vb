@@ -151,6 +151,7 @@ Partial Public Class Procedura_guidata
 
         ElseIf stato = 3 Then
             stato = 4
+            stato4()
             btnIndietro.Enabled = True
             btnAvanti.Enabled = True
         ElseIf stato = 4 Then
