@@ -376,11 +376,11 @@ Partial Public Class Procedura_guidata
             End If
         End If
 
-        ' Its Boolean result is not checked here. The wizard advances to stato 13 or 14 either
-        ' way.
-        sendModbus(pBar1, True)
+        ' A failed send has already been reported by sendModbus, so the wizard stays on this page.
+        Dim inviato As Boolean = sendModbus(pBar1, True)
         pBar1.Value = 0
         pBar1.Visible = False
+        If Not inviato Then Exit Sub
         'Parsa alla stato successivo
         If ComboBoxMode.SelectedIndex = 0 Then
             stato = 13
