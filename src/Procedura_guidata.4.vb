@@ -14,10 +14,9 @@ Partial Public Class Procedura_guidata
     Private Sub Timer2_action()
         Try
 
-            ' The selection is restored by position, not by port name. If the port list changes
-            ' between ticks, the same index can point at a different port. An index past the new
-            ' end throws, and the empty Catch swallows it.
-            Dim indice As Integer = cmbModbusCom.SelectedIndex
+            ' The selection is restored by port name, so a port plugged in or removed between ticks
+            ' does not move it. A chosen port that is gone leaves nothing selected.
+            Dim porta As Object = cmbModbusCom.SelectedItem
             Dim Porte_seriale As String()
             Porte_seriale = mCom.Get_Serial()
             ' Sort then Reverse gives descending ordinal order, e.g. COM1, COM10, COM3 becomes
@@ -31,7 +30,7 @@ Partial Public Class Procedura_guidata
                 cmbModbusCom.Items.Add(Porte_seriale(i))
             Next
             If Porte_seriale.Length > 0 Then
-                cmbModbusCom.SelectedIndex = indice
+                cmbModbusCom.SelectedIndex = cmbModbusCom.Items.IndexOf(porta)
             End If
         Catch ex As Exception
 
@@ -40,7 +39,7 @@ Partial Public Class Procedura_guidata
     End Sub
 
     ''' <summary>
-    ''' Refreshes the port list on every tick, keeping the user's current pick by index.
+    ''' Refreshes the port list on every tick, keeping the user's current pick by name.
     ''' </summary>
     Private Sub Timer2_Tick_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         Timer2_action()
