@@ -240,6 +240,7 @@ Partial Public Class Procedura_guidata
         ' &H3F0 is 1008, so the ADC polarity group appears only from firmware 1009. Offline mode
         ' sets fw to 1009 and therefore shows it.
         If fw > &H3F0 Then
+            GroupBoxADCPolarity.Visible = True
             If ComboBoxMode.SelectedIndex = 0 Then
                 GroupBoxADCPolarity.Enabled = False
                 ComboBoxADCPolarity.SelectedIndex = 0
