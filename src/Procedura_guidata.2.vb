@@ -386,7 +386,9 @@ Partial Public Class Procedura_guidata
             ' The same reset command sent at the end of sendModbus. All exceptions are swallowed,
             ' so callers get no sign of failure.
             mRtu.Write_Single_Register(67, 43948)
+            mCom.Serial_Close()
         Catch ex As Exception
+            If mCom.Serial_isOpen Then mCom.Serial_Close()
         End Try
     End Sub
 
