@@ -369,10 +369,10 @@ Partial Public Class Procedura_guidata
             TextBox0Out.Text = "4"
             TextBoxUnitMis100Out.Text = "mA"
             TextBoxUnitMis0Out.Text = "mA"
-
-            TextBoxUnitMeasOut100.Text = ComboBoxMeasureUnit.SelectedItem
-            TextBoxUnitMeasOut0.Text = ComboBoxMeasureUnit.SelectedItem
         End If
+
+        TextBoxUnitMeasOut100.Text = ComboBoxMeasureUnit.SelectedItem
+        TextBoxUnitMeasOut0.Text = ComboBoxMeasureUnit.SelectedItem
     End Sub
 
     ''' <summary>
