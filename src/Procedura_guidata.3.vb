@@ -420,6 +420,7 @@ parte_visuale:
                 btnAvanti.Enabled = False
                 btnIndietro.Enabled = False
                 nuovaTab()
+                Exit Sub
             End If
 
             'Zero condition register
