@@ -751,35 +751,35 @@ parte_visuale:
             Dim update As String = INI_LEGGI(inifile, sezGenerale, keyUpdate, "")
             ' The location to check is read from the ini. XmlTextReader accepts either a file path
             ' or a URL.
-            Dim local As New XmlTextReader(update)
-            ' With no resolver, external DTDs and entities are not fetched.
-            local.XmlResolver = Nothing
+            Using local As New XmlTextReader(update)
+                ' With no resolver, external DTDs and entities are not fetched.
+                local.XmlResolver = Nothing
 
-            'controlliamo che l'xml sia corretto e che il root sia quello corretto
-            local.MoveToContent()
+                'controlliamo che l'xml sia corretto e che il root sia quello corretto
+                local.MoveToContent()
 
-            Dim key As String = ""
-            ' The root element name must match the one set in the ini. Otherwise nothing is read
-            ' and versione stays Nothing.
-            If local.NodeType = XmlNodeType.Element And local.Name = INI_LEGGI(inifile, sezGenerale, keyUpdateName, "") Then
-                While local.Read
-                    'se l'elemento e' un inizio tag allora memorizziamolo
-                    If local.NodeType = XmlNodeType.Element Then
-                        ' Remembers the most recent start tag, so text is matched to it whatever
-                        ' its nesting.
-                        key = local.Name
-                        'l'elemento e' un testo allora recuperiamo il valore e memorizziamolo nelle proprieta
-                    ElseIf local.NodeType = XmlNodeType.Text And local.HasValue Then
-                        If key = "version" Then
-                            versione = convertVersionDratefen(local.Value)
-                        ElseIf key = "url" Then
-                            link = local.Value
+                Dim key As String = ""
+                ' The root element name must match the one set in the ini. Otherwise nothing is read
+                ' and versione stays Nothing.
+                If local.NodeType = XmlNodeType.Element And local.Name = INI_LEGGI(inifile, sezGenerale, keyUpdateName, "") Then
+                    While local.Read
+                        'se l'elemento e' un inizio tag allora memorizziamolo
+                        If local.NodeType = XmlNodeType.Element Then
+                            ' Remembers the most recent start tag, so text is matched to it whatever
+                            ' its nesting.
+                            key = local.Name
+                            'l'elemento e' un testo allora recuperiamo il valore e memorizziamolo nelle proprieta
+                        ElseIf local.NodeType = XmlNodeType.Text And local.HasValue Then
+                            If key = "version" Then
+                                versione = convertVersionDratefen(local.Value)
+                            ElseIf key = "url" Then
+                                link = local.Value
+                            End If
                         End If
-                    End If
-                End While
-            End If
+                    End While
+                End If
 
-            local.Close()
+            End Using
 
             ' Version.CompareTo(Nothing) returns a positive value. A missing version element
             ' therefore reports the program as up to date.
