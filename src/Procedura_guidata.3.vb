@@ -722,7 +722,7 @@ parte_visuale:
         showHelp()
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles ButtonHome.Click
+    Private Sub ButtonHome_Click(sender As Object, e As EventArgs) Handles ButtonHome.Click
         ' All three timers are stopped first, so no tick touches the port after leaving the
         ' current step.
         Timer4.Stop()

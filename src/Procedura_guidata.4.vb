@@ -279,7 +279,7 @@ Partial Public Class Procedura_guidata
     ''' 6. This decision uses the mode field, while ButtonSendConfigurationAndCell uses
     ''' ComboBoxMode.SelectedIndex.
     ''' </summary>
-    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles ButtonCellCalibration.Click
+    Private Sub ButtonCellCalibration_Click(sender As Object, e As EventArgs) Handles ButtonCellCalibration.Click
         flag_test_configurazione = True
         If mode = 0 Then
             stato = 13
@@ -396,7 +396,7 @@ Partial Public Class Procedura_guidata
         nuovaTab()
     End Sub
 
-    Private Sub Btn_InviaCfg_Click_1(sender As Object, e As EventArgs) Handles Btn_InviaCfg.Click
+    Private Sub Btn_InviaCfg_Click(sender As Object, e As EventArgs) Handles Btn_InviaCfg.Click
 
         ' Same offline recovery as ButtonSendConfigurationAndCell, but on success it only sends
         ' and stays on the current state.
@@ -429,11 +429,11 @@ Partial Public Class Procedura_guidata
 
     End Sub
 
-    Private Sub LinguaToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles LinguaToolStripMenuItem.Click
+    Private Sub LinguaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LinguaToolStripMenuItem.Click
         cambiaLingua(True)
     End Sub
 
-    Private Sub ControllaAggiornamentoToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ControllaAggiornamentoToolStripMenuItem.Click
+    Private Sub ControllaAggiornamentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ControllaAggiornamentoToolStripMenuItem.Click
         checkVersione()
     End Sub
 
