@@ -17,8 +17,7 @@ Partial Public Class Procedura_guidata
             ' The selection is restored by port name, so a port plugged in or removed between ticks
             ' does not move it. A chosen port that is gone leaves nothing selected.
             Dim porta As Object = cmbModbusCom.SelectedItem
-            Dim Porte_seriale As String()
-            Porte_seriale = mCom.Get_Serial()
+            Dim Porte_seriale As String() = mCom.Get_Serial()
             ' Sort then Reverse gives descending ordinal order, e.g. COM1, COM10, COM3 becomes
             ' COM3, COM10, COM1.
             Array.Sort(Porte_seriale)
@@ -100,12 +99,8 @@ Partial Public Class Procedura_guidata
         mRtu.nRetry = 3
         mRtu.Address = numModbusAddr.Value
         mRtu.Timeout = 1000
-        Dim dati As Integer() = {}
-        Dim dato As Byte() = {}
-        ReDim dati(0)
         'set tare ram
-        dati(0) = 49594
-        mRtu.Write_Single_Register(67, dati(0))
+        mRtu.Write_Single_Register(67, 49594)
 
     End Sub
     ''' <summary>
@@ -131,12 +126,8 @@ Partial Public Class Procedura_guidata
         mRtu.nRetry = 3
         mRtu.Address = numModbusAddr.Value
         mRtu.Timeout = 1000
-        Dim dati As Integer() = {}
-        Dim dato As Byte() = {}
-        ReDim dati(0)
         'set tare flash done 
-        dati(0) = 49914
-        mRtu.Write_Single_Register(67, dati(0))
+        mRtu.Write_Single_Register(67, 49914)
     End Sub
     ''' <summary>
     ''' Same port setup as GetTareRAM, with its own command value written to register 67.
@@ -161,12 +152,8 @@ Partial Public Class Procedura_guidata
         mRtu.nRetry = 3
         mRtu.Address = numModbusAddr.Value
         mRtu.Timeout = 1000
-        Dim dati As Integer() = {}
-        Dim dato As Byte() = {}
-        ReDim dati(0)
         'set full scale flash
-        dati(0) = 50700
-        mRtu.Write_Single_Register(67, dati(0))
+        mRtu.Write_Single_Register(67, 50700)
     End Sub
     ''' <summary>
     ''' Same port setup as GetTareRAM, then the known weight is written as a float over two
@@ -193,11 +180,8 @@ Partial Public Class Procedura_guidata
         mRtu.Address = numModbusAddr.Value
         mRtu.Timeout = 1000
 
-        Dim dati As Integer() = {}
-        Dim dato As Byte() = {}
-        ' ReDim dati(2) makes indexes 0 to 2. setFloat fills from index 0, and two registers are
-        ' sent.
-        ReDim dati(2)
+        ' dati(2) has indexes 0 to 2. setFloat fills from index 0, and two registers are sent.
+        Dim dati(2) As Integer
         setFloat(dati, 0, NumericUpDownKnownWeight.Value)
         mRtu.Write_Multiple_Register(47, 2, dati)
 
@@ -486,9 +470,7 @@ Partial Public Class Procedura_guidata
         If offline Then
             If Not ricercaOffline() Then
 
-                Dim message As String
-                message = My.Resources.impostaAddrModbus1
-                visualizzaMsg(message)
+                visualizzaMsg(My.Resources.impostaAddrModbus1)
                 Exit Sub
             End If
         End If
@@ -496,10 +478,9 @@ Partial Public Class Procedura_guidata
         ' target address into NumericUpDownModbusNewAddr before sendModbus runs.
         cmbMBon.SelectedIndex = 1
         NumericUpDownModbusNewAddr.Value = numAddrSendMult.Value
-        Dim returnVal As Boolean
         pBarMult.Value = 0
         pBarMult.Visible = True
-        returnVal = sendModbus(pBarMult, True)
+        Dim returnVal As Boolean = sendModbus(pBarMult, True)
         pBarMult.Value = 0
         pBarMult.Visible = False
         'Parsa alla stato successivo

@@ -56,11 +56,9 @@ Partial Public Class Procedura_guidata
     End Sub
 
     Private Function encodeCmb(ByRef c As System.Windows.Forms.ComboBox) As String
-        Dim ret As String
         ' The item text is written only for readability. decodeCmb restores from the index after
         ' the comma. A combo with SelectedIndex -1 throws here.
-        ret = CStr(c.Items(c.SelectedIndex)) & "," & String.Format("{0}", c.SelectedIndex)
-        Return ret
+        Return CStr(c.Items(c.SelectedIndex)) & "," & String.Format("{0}", c.SelectedIndex)
     End Function
 
     Private Sub decodeCmb(ByRef c As System.Windows.Forms.ComboBox, ByVal s As String)
@@ -207,7 +205,7 @@ Partial Public Class Procedura_guidata
             mRtu.nRetry = 3
             mRtu.Address = CInt(numModbusAddr.Value)
             mRtu.Timeout = 1000
-            Dim req(-1) As Integer, ReqNrR(-1) As Byte
+            Dim req(-1) As Integer
             ReDim req(0)
 
             ' Register 2 is written only when fw is above 1008. Older firmware gets no polarity
@@ -348,7 +346,6 @@ Partial Public Class Procedura_guidata
             mRtu.Write_Single_Register(67, 43948)
 
             mRtu.Timeout = 4000 'Longer timeout in order to wait for scale reset
-            Dim res(1) As Integer
             ' The result is discarded. The read runs under the longer timeout above and only waits
             ' for the device before the port closes.
             mRtu.Read_Holding_Registers(0, 1)
@@ -382,7 +379,6 @@ Partial Public Class Procedura_guidata
             mRtu.nRetry = 3
             mRtu.Address = CInt(numModbusAddr.Value)
             mRtu.Timeout = 1000
-            Dim ReqNrR(-1) As Byte
             ' The same reset command sent at the end of sendModbus. All exceptions are swallowed,
             ' so callers get no sign of failure.
             mRtu.Write_Single_Register(67, 43948)
@@ -435,8 +431,7 @@ Partial Public Class Procedura_guidata
     ''' gives words 16256, 0 for index 0 and 0, 16256 otherwise.
     ''' </summary>
     Private Sub setFloat(ByRef reply() As Integer, ByVal ind As Integer, ByVal s As Single)
-        Dim lst() As Byte
-        lst = BitConverter.GetBytes(s)
+        Dim lst() As Byte = BitConverter.GetBytes(s)
 
         If ComboBoxFPConfig.SelectedIndex = 0 Then
             'little

@@ -49,7 +49,6 @@ Partial Public Class Procedura_guidata
             Dim vals() As Integer = {}
             'Read condition register
             mRtu.Timeout = 600
-            vals = {0, 0, 0}
             ' The firmware number decides what register 2 holds. At 1008 or below it is not read
             ' and both combo boxes keep their current values. From 2911 it also carries the
             ' floating-point setting.
@@ -87,7 +86,6 @@ Partial Public Class Procedura_guidata
             NumericUpDownDelay.Value = vals(1) And (16 * 16 - 1)
 
             'Read Fixed Parameters (setup parameters)
-            vals = {0, 0, 0}
             ' Registers 43..56 hold seven 32-bit floats, two registers each, at offsets 0, 2, ...
             ' 12. Register 47 (offset 4) is the known weight, which the live reading also reads on
             ' its own.
@@ -163,8 +161,6 @@ Partial Public Class Procedura_guidata
             ElseIf fval < DWeight.Minimum Then
                 DWeight.Value = DWeight.Minimum
             End If
-
-            vals = {0, 0, 0, 0, 0}
 
             ' Registers 57..60: delta time, packed output settings, an ADC speed code, and the
             ' sample count in the low 7 bits.
@@ -311,13 +307,10 @@ Partial Public Class Procedura_guidata
     End Sub
     Private Sub btnSendStrum_Click(sender As Object, e As EventArgs) Handles btnSendStrum.Click
         'tab 1
-        Dim ricerca As Boolean
-
         ' In offline mode, a successful offline search goes straight on to sending. Otherwise the
         ' wizard returns to the connection step and starts Timer2.
         If offline Then
-            ricerca = ricercaOffline()
-            If ricerca = True Then
+            If ricercaOffline() Then
                 GoTo parte_visuale
             Else
                 GoTo parte_connessione
@@ -433,11 +426,9 @@ parte_visuale:
             ProgressBarWithout.Value = 20
             ProgressBarWith.Value = 20
 
-            Dim vals() As Integer = {}
-            vals = {0, 0, 0}
             ' Register 1 is compared against the same firmware thresholds (1008, 2911) used when
             ' reading the parameters. Register 2 holds the condition bits.
-            vals = mRtu.Read_Holding_Registers(1, 2)
+            Dim vals() As Integer = mRtu.Read_Holding_Registers(1, 2)
 
             Dim polInt As Integer
             If vals(0) > 1008 Then
@@ -464,7 +455,6 @@ parte_visuale:
             End If
 
             'read known weight
-            vals = {0, 0, 0}
             vals = mRtu.Read_Holding_Registers(47, 2)
 
             NumericUpDownKnownWeight.Value = CDec(getFloat(vals, 0))
@@ -503,35 +493,35 @@ parte_visuale:
             ProgressBarWithout.Value = 60
             ProgressBarWith.Value = 60
 
-            Dim ftemp As Integer() = {0, 0, 0}
+            Dim ftemp As Integer()
             'Read ratio and DIP
             vals = mRtu.Read_Holding_Registers(66, 1)
             If (vals(0) And 7) = 0 Then 'DIP
                 TextBoxRatioVal.Text = "1"
-                TextBoxRatioFrom.Text = CStr("DIPs")
+                TextBoxRatioFrom.Text = "DIPs"
             ElseIf (vals(0) And 7) = 1 Then 'DIP
                 TextBoxRatioVal.Text = "2"
-                TextBoxRatioFrom.Text = CStr("DIPs")
+                TextBoxRatioFrom.Text = "DIPs"
             ElseIf (vals(0) And 7) = 2 Then 'DIP
                 TextBoxRatioVal.Text = "4"
-                TextBoxRatioFrom.Text = CStr("DIPs")
+                TextBoxRatioFrom.Text = "DIPs"
             ElseIf (vals(0) And 7) = 3 Then 'DIP
                 TextBoxRatioVal.Text = "8"
-                TextBoxRatioFrom.Text = CStr("DIPs")
+                TextBoxRatioFrom.Text = "DIPs"
             ElseIf (vals(0) And 7) = 4 Then 'DIP
                 TextBoxRatioVal.Text = "16"
-                TextBoxRatioFrom.Text = CStr("DIPs")
+                TextBoxRatioFrom.Text = "DIPs"
             ElseIf (vals(0) And 7) = 5 Then 'DIP
                 TextBoxRatioVal.Text = "32"
-                TextBoxRatioFrom.Text = CStr("DIPs")
+                TextBoxRatioFrom.Text = "DIPs"
             ElseIf (vals(0) And 7) = 6 Then 'DIP
                 TextBoxRatioVal.Text = "64"
-                TextBoxRatioFrom.Text = CStr("DIPs")
+                TextBoxRatioFrom.Text = "DIPs"
             ElseIf (vals(0) And 7) = 7 Then 'eeprom
                 ftemp = mRtu.Read_Holding_Registers(43, 2)
 
                 TextBoxRatioVal.Text = CStr(getFloat(ftemp, 0))
-                TextBoxRatioFrom.Text = CStr("EEPROM")
+                TextBoxRatioFrom.Text = "EEPROM"
             End If
 
 
@@ -544,13 +534,13 @@ parte_visuale:
             End If
 
             If (vals(0) And (3 * 32)) = 0 Then
-                TextBoxAnalogOut.Text = CStr("0-10V")
+                TextBoxAnalogOut.Text = "0-10V"
             ElseIf (vals(0) And (3 * 32)) = 2 * 32 Then
-                TextBoxAnalogOut.Text = CStr("0-20mA")
+                TextBoxAnalogOut.Text = "0-20mA"
             ElseIf (vals(0) And (3 * 32)) = 1 * 32 Then
-                TextBoxAnalogOut.Text = CStr("0-5V")
+                TextBoxAnalogOut.Text = "0-5V"
             ElseIf (vals(0) And (3 * 32)) = 3 * 32 Then
-                TextBoxAnalogOut.Text = CStr("4-20mA")
+                TextBoxAnalogOut.Text = "4-20mA"
             End If
 
             If (vals(0) And 128) Then

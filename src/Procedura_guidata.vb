@@ -451,9 +451,7 @@ Partial Public Class Procedura_guidata
     ''' Both paths return False and leave the status as "not connected".
     ''' </summary>
     Private Function ricercaOffline() As Boolean
-        Dim isInit As Boolean = False
-        Dim s() As String = New String(-1) {}
-        s = mCom.Get_Serial()
+        Dim s() As String = mCom.Get_Serial()
 
         ' Port names are sorted, then reversed, to try them in descending string order, e.g. COM3,
         ' COM2, COM10, COM1.
@@ -566,9 +564,7 @@ Partial Public Class Procedura_guidata
             mRtu.Timeout = 300
             mRtu.Address = addr
 
-            Dim reply() As Integer = New Integer(-1) {}
-
-            reply = mRtu.Read_Holding_Registers(0, 1)
+            Dim reply() As Integer = mRtu.Read_Holding_Registers(0, 1)
 
             ' CInt rounds value/256 to the nearest integer rather than truncating, so this accepts
             ' register 0 values 5761 to 6015. The port is left open only on success.
@@ -621,9 +617,7 @@ Partial Public Class Procedura_guidata
             mRtu.Timeout = 800
             mRtu.Address = addr
 
-            Dim reply() As Integer = New Integer(-1) {}
-
-            reply = mRtu.Read_Holding_Registers(1, 1)
+            Dim reply() As Integer = mRtu.Read_Holding_Registers(1, 1)
 
             If reply.Length = 1 Then
                 ' fw is stored even when the firmware is rejected. The status text and stato3 read
