@@ -69,7 +69,7 @@ Partial Public Class Procedura_guidata
                 ComboBoxADCPolarity.SelectedIndex = vals(0) And (1)
                 ' Bit 8 of register 2 selects the floating-point layout, so (value And 256) / 256
                 ' is always 0 or 1. For example, 0x0101 gives polarity 1 and FP index 1.
-                ComboBoxFPConfig.SelectedIndex = (vals(0) And 16 * 16) / 256
+                ComboBoxFPConfig.SelectedIndex = (vals(0) And 256) / 256
             End If
 
             'Read Modbus Line
@@ -81,9 +81,9 @@ Partial Public Class Procedura_guidata
             ' Register 3 packs the Modbus address in its high byte and the parity index in its low
             ' byte. Register 4 packs the baud index (high byte) and the response delay (low byte).
             NumericUpDownModbusNewAddr.Value = vals(0) \ 256
-            ComboBoxNewParity.SelectedIndex = vals(0) And (16 * 16 - 1)
+            ComboBoxNewParity.SelectedIndex = vals(0) And 255
             ComboBoxNewBaud.SelectedIndex = vals(1) \ 256
-            NumericUpDownDelay.Value = vals(1) And (16 * 16 - 1)
+            NumericUpDownDelay.Value = vals(1) And 255
 
             'Read Fixed Parameters (setup parameters)
             ' Registers 43..56 hold seven 32-bit floats, two registers each, at offsets 0, 2, ...
@@ -200,19 +200,19 @@ Partial Public Class Procedura_guidata
             ComboBoxOutMode.SelectedIndex = IIf(mode > 3, 0, mode)
 
             ' Only these exact codes map to indexes 0..6. Every other code shows as index 7.
-            If vals(2) = &H1B Then
+            If vals(2) = 27 Then
                 ComboBoxADCSpeed.SelectedIndex = 0
-            ElseIf vals(2) = &H37 Then
+            ElseIf vals(2) = 55 Then
                 ComboBoxADCSpeed.SelectedIndex = 1
-            ElseIf vals(2) = &H52 Then
+            ElseIf vals(2) = 82 Then
                 ComboBoxADCSpeed.SelectedIndex = 2
-            ElseIf vals(2) = &H6D Then
+            ElseIf vals(2) = 109 Then
                 ComboBoxADCSpeed.SelectedIndex = 3
-            ElseIf vals(2) = &H9B Then
+            ElseIf vals(2) = 155 Then
                 ComboBoxADCSpeed.SelectedIndex = 4
-            ElseIf vals(2) = &HB7 Then
+            ElseIf vals(2) = 183 Then
                 ComboBoxADCSpeed.SelectedIndex = 5
-            ElseIf vals(2) = &HD2 Then
+            ElseIf vals(2) = 210 Then
                 ComboBoxADCSpeed.SelectedIndex = 6
             Else
                 ComboBoxADCSpeed.SelectedIndex = 7
@@ -445,7 +445,7 @@ parte_visuale:
                 polInt = 0
             End If
             If vals(0) >= 2911 Then
-                If (vals(1) And 16 * 16) = 16 * 16 Then
+                If (vals(1) And 256) = 256 Then
                     TextBoxFPConfig.Text = "FP L/H"
                     ComboBoxFPConfig.SelectedIndex = 1
                 Else

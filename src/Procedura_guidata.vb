@@ -237,9 +237,9 @@ Partial Public Class Procedura_guidata
             DratefenGroupBoxCellFullScale.Enabled = False
         End If
 
-        ' &H3F0 is 1008, so the ADC polarity group appears only from firmware 1009. Offline mode
-        ' sets fw to 1009 and therefore shows it.
-        If fw > &H3F0 Then
+        ' The ADC polarity group appears only from firmware 1009. Offline mode sets fw to 1009 and
+        ' therefore shows it.
+        If fw > 1008 Then
             GroupBoxADCPolarity.Visible = True
             If ComboBoxMode.SelectedIndex = 0 Then
                 GroupBoxADCPolarity.Enabled = False
